@@ -8,6 +8,7 @@ Public Class ACD
     Public Sub Initialize(_Device As IDeviceTelephony)
         On Error GoTo ErrHandler
 
+        m_Device = _Device
         Dim Groups As dbPacket = _Device.GetProperty("AcdGroups")
 
         ' Clearing first keeps repeated calls from stacking duplicate rows.
