@@ -160,7 +160,7 @@ Start:
         ' Updates may be raised off the UI thread, so the call is queued onto the control's thread
         ' before any label is touched.
         If Me.InvokeRequired Then
-            Me.BeginInvoke(New Delegate_ItemUpdated(AddressOf Device_Updated), sEntityId, sChanges)
+            Me.BeginInvoke(New Delegate_ItemUpdated(AddressOf Device_Updated), sEntityId, Packet, sChanges)
         Else
             Redraw()
         End If
@@ -279,15 +279,15 @@ Start:
         If m_Device Is Nothing Then m_Device = New Entity(Packet, Nothing)
 
         ' The current value is passed as the default, so a field missing from the packet keeps its
-        ' value. DirectionState and ContactState are stored under Direction and Contact.
+        ' value.
         m_Device.Value("Id", Nothing) = Packet.Value("Id", m_Device.Value("Id", Nothing))
         m_Device.Value("ShortName", Nothing) = Packet.Value("ShortName", m_Device.Value("ShortName", Nothing))
         m_Device.Value("Name", Nothing) = Packet.Value("Name", m_Device.Value("Name", Nothing))
         m_Device.Value("State", Nothing) = Packet.Value("State", m_Device.Value("State", Nothing))
-        m_Device.Value("Direction", Nothing) = Packet.Value("DirectionState", m_Device.Value("Direction", Nothing))
+        m_Device.Value("DirectionState", Nothing) = Packet.Value("DirectionState", m_Device.Value("DirectionState", Nothing))
         m_Device.Value("Availability", Nothing) = Packet.Value("Availability", m_Device.Value("Availability", Nothing))
-        m_Device.Value("Direction", Nothing) = Packet.Value("DirectionState", m_Device.Value("Direction", Nothing))
-        m_Device.Value("Contact", Nothing) = Packet.Value("ContactState", m_Device.Value("Contact", Nothing))
+        m_Device.Value("DirectionState", Nothing) = Packet.Value("DirectionState", m_Device.Value("DirectionState", Nothing))
+        m_Device.Value("ContactState", Nothing) = Packet.Value("ContactState", m_Device.Value("ContactState", Nothing))
         m_Device.Value("AbsenceText", Nothing) = Packet.Value("AbsenceText", m_Device.Value("AbsenceText", Nothing))
 
         ' Keeps the name at least 30 pixels past the short name's width, and only ever moves it
@@ -488,6 +488,8 @@ Start:
         RaiseEvent DoAction(e.ClickedItem.Tag, Nothing)
 
     End Sub
+
+    Private Delegate Sub Delegate_ItemUpdated(ByVal sEntityId As String, ByVal Packet As dbPacket, ByVal sChanges As String)
 
 
 End Class
