@@ -37,6 +37,18 @@ Public Class dbPacket
         End Set
     End Property
 
+    ''' <summary>
+    ''' Takes the packet's values and returns the names of those that changed, comma-separated.
+    ''' </summary>
+    Friend Function Merge(ByVal Packet As dbPacket) As String
+        Dim Changes As New List(Of String)
+        For Each Item As KeyValuePair(Of String, Object) In Packet.Values
+            If Not Object.Equals(Value(Item.Key), Item.Value) Then Changes.Add(Item.Key)
+            Value(Item.Key) = Item.Value
+        Next
+        Return Join(Changes.ToArray(), ",")
+    End Function
+
     Public ReadOnly Property Id() As String
         Get
             Return CStr(Value("Id", ""))

@@ -24,18 +24,6 @@ Public Class Entity
         Next
     End Sub
 
-    ''' <summary>
-    ''' Takes the packet's values and returns the names of those that changed, comma-separated.
-    ''' </summary>
-    Private Function Merge(ByVal Packet As dbPacket) As String
-        Dim Changes As New List(Of String)
-        For Each Item As KeyValuePair(Of String, Object) In Packet.Values
-            If Not Object.Equals(Value(Item.Key), Item.Value) Then Changes.Add(Item.Key)
-            Value(Item.Key) = Item.Value
-        Next
-        Return Join(Changes.ToArray(), ",")
-    End Function
-
     Friend Sub Change(ByVal Packet As dbPacket)
         If Packet Is Nothing Then
             RaiseEvent Removed(Id)
@@ -119,9 +107,7 @@ Public Class Session
                 If Packet Is Nothing Then
                     m_Records.Remove(Record)
                 Else
-                    For Each Item As KeyValuePair(Of String, Object) In Packet.Values
-                        Record.Value(Item.Key) = Item.Value
-                    Next
+                    Record.Merge(Packet)
                 End If
             Next
         End SyncLock
