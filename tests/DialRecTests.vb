@@ -1,11 +1,17 @@
 Public Class DialRecTests
     ''' <summary>
-    ''' Opens the dialog as its caller does; once shown, edits the fourth box and presses the button.
+    ''' Whether the Exclude box was visible while the dialog was shown.
+    ''' </summary>
+    Private bExcludeShown As Boolean
+
+    ''' <summary>
+    ''' Opens the dialog as its caller does; once shown, notes the Exclude box, edits the fourth box and presses the button.
     ''' </summary>
     Private Function Run(ByVal bRecording As Boolean, ByVal Config As dbPacket, ByVal sButton As String, ByRef frm As frmDialRec) As dbResult
         Dim Dialog As New frmDialRec
         frm = Dialog
         AddHandler Dialog.Shown, Sub()
+                                     bExcludeShown = Dialog.chkExclude.Visible
                                      Dialog.TextBox4.Text = "edited"
                                      If sButton = "OK" Then Dialog.OK.PerformClick()
                                      If sButton = "Cancel" Then Dialog.Cancel.PerformClick()
@@ -21,7 +27,7 @@ Public Class DialRecTests
         Dim Result = Run(False, NewPacket("Type=INTERNET", "Application=example.org", "Form=home", "Textbox=q", "Exclude=yes"), "OK", frm)
         Assert.Equal("&Domain:", frm.Label2.Text)
         Assert.Equal("&Page:", frm.Label3.Text)
-        Assert.False(frm.chkExclude.Visible)
+        Assert.False(bExcludeShown)
         Assert.Equal("SUCCESS", Result.Result)
         Dim Values As dbPacket = Result.Value
         Assert.Equal({"INTERNET", "example.org", "home", "edited", "1"}, {"Type", "Application", "Form", "Textbox", "Exclude"}.Select(Function(k) Values.Value(k)).ToArray())
