@@ -108,7 +108,7 @@ Start:
             Case "DEVICE"
                 sFields = "Id,ShortName,Name,State,DirectionState,ContactState,Availability,Message"
             Case "USER"
-                sFields = "Id,ShortName,Name,State,DirectionState,ContactState,Availability,Message"""
+                sFields = "Id,ShortName,Name,State,DirectionState,ContactState,Availability,Message"
             Case Else
                 Return False
         End Select
@@ -117,6 +117,7 @@ Start:
         If gSession Is Nothing Then Return False
 
         m_Device = gSession.dbGetEntity(sEntityType, _Filter, New dbFields(sFields), True)
+        If m_Device Is Nothing Then Return False
         Redraw()
 
         RingTimer.AttachEvent(AddressOf RingTimer_Tick)
@@ -209,8 +210,8 @@ Start:
                 picState.Height = 20
                 picState.Image = EntityPicture(sType, m_State, 0)
             Else
-                ' Other types use the peer's picture, and only once the packet has an Id.
-                If Len(Packet.Id) > 0 Then
+                ' Other types use the peer's picture, and only when there is a peer and the packet has an Id.
+                If Len(Packet.Id) > 0 And m_Peer IsNot Nothing Then
                     picState.SizeMode = PictureBoxSizeMode.CenterImage
                     picState.Height = 20
                     picState.Image = m_Peer.Picture
@@ -389,6 +390,7 @@ Start:
 
             ' The menu is rebuilt on every right click from the actions for the current entity.
             ' Each item's Tag carries the action string that is read on click.
+            If m_Menu IsNot Nothing Then m_Menu.Dispose()
             m_Menu = New System.Windows.Forms.ContextMenuStrip
 
             Dim Packet As dbPacket = gSession.CommonDevice.GetActions(Me.Entity, EntityType)
