@@ -50,7 +50,7 @@ ErrorHandler:
 StartHere:
         ' Pic is anchored Top and Right, so in right-to-left it is pinned back to the left edge
         ' after every resize.
-        If CInt(RightToLeft) = 0 Then Return
+        If RightToLeft = RightToLeft.No Then Return
 
         Pic.Left = 4
     End Sub

@@ -50,7 +50,7 @@ Public Class frmDialRec
     iHelpId = 1015
 
     If Not gTranslate Is Nothing Then Me.RightToLeft = gTranslate.RightToLeft
-    If Not gTranslate Is Nothing Then Me.RightToLeftLayout = (gTranslate.RightToLeft <> 0)
+    If Not gTranslate Is Nothing Then Me.RightToLeftLayout = (gTranslate.RightToLeft <> RightToLeft.No)
 
     Me.ShowDialog()
 
@@ -95,7 +95,7 @@ PROC_ERR:
     iHelpId = 1017
 
     If Not gTranslate Is Nothing Then Me.RightToLeft = gTranslate.RightToLeft
-    If Not gTranslate Is Nothing Then Me.RightToLeftLayout = (gTranslate.RightToLeft <> 0)
+    If Not gTranslate Is Nothing Then Me.RightToLeftLayout = (gTranslate.RightToLeft <> RightToLeft.No)
 
     Me.ShowDialog()
 
